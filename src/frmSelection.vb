@@ -389,6 +389,11 @@ Public Class frmSelection
         ' Reached only when all three folders exist. Setting Checked raises CheckedChanged, which
         ' also sets SelOpt to 1.
         RadioButton1.Checked = True
+        ' An argument string runs its option at once, without the main window.
+        If Command() <> "" Then
+            Me.Hide()
+            StartWithArgs()
+        End If
     End Sub
 
     Private Sub ButtonHelp_Click(sender As Object, e As EventArgs) Handles ButtonHelp.Click

@@ -53,8 +53,8 @@ Module modFuncsSubs
     End Sub
 
     ''' <summary>
-    ''' Returns the folder part of a path without its last backslash, so "C:\Data\x.txt" gives
-    ''' "C:\Data". With no backslash it returns "C:".
+    ''' Returns the folder part of a path without its last backslash or slash, so "C:\Data\x.txt"
+    ''' gives "C:\Data" and "/tmp/x/line.txt" gives "/tmp/x". With neither it returns "C:".
     ''' </summary>
     Public Function StripDir(ByVal FiNa As String) As String
         Dim p1, T, p2 As Integer
@@ -64,7 +64,7 @@ Module modFuncsSubs
         Fo = False
         p1 = Len(FiNa)
         For p2 = 1 To p1
-            If Mid(LT, p1, 1) = "\" Then
+            If Mid(LT, p1, 1) = "\" Or Mid(LT, p1, 1) = "/" Then
                 p1 = p1 - 1
                 Fo = True
                 Exit For
@@ -80,7 +80,7 @@ Module modFuncsSubs
 
     ''' <summary>
     ''' Writes a copy of the selected text file with extra points along each segment, spaced under
-    ''' 0.5 km, into TextPath as "&lt;name&gt;_gaps_filled.txt".
+    ''' maxGap km, into TextPath as "&lt;name&gt;_gaps_filled.txt".
     ''' </summary>
     Public Sub Gap_Fill()
         Dim Lon1, Lat1, Lon2, Lat2, DIRE, DIST As Double
@@ -115,9 +115,9 @@ Module modFuncsSubs
                     DIRE = FDirection(InCoo(I, 1), InCoo(I, 0), InCoo(I + 1, 1), InCoo(I + 1, 0))
                     DIST = FDistance(InCoo(I, 1), InCoo(I, 0), InCoo(I + 1, 1), InCoo(I + 1, 0))
                     ' Assigning to an Integer rounds to the nearest whole number. Example: DIST =
-                    ' 1.2 km gives NumTN = 2 and steps of 0.4 km, so points lie at 0, 0.4 and 0.8
-                    ' km from point I. Every step is shorter than 0.5 km.
-                    NumTN = DIST / 0.5
+                    ' 1.2 km and maxGap = 0.5 give NumTN = 2 and steps of 0.4 km, so points lie at
+                    ' 0, 0.4 and 0.8 km from point I. Every step is shorter than maxGap.
+                    NumTN = DIST / maxGap
                     NumT = DIST / (NumTN + 1)
                     For T = 0 To NumTN
                         NewPointCoordinates(InCoo(I, 1), InCoo(I, 0), DIRE, NumT * T)
@@ -145,14 +145,14 @@ Module modFuncsSubs
     End Sub
 
     ''' <summary>
-    ''' Sets CuttedFN to the part of SelectedFile after its last backslash, extension included, for
-    ''' example "line.txt". With no backslash, CuttedFN is left as it was.
+    ''' Sets CuttedFN to the part of SelectedFile after its last backslash or slash, extension
+    ''' included, for example "line.txt". With neither, CuttedFN is left as it was.
     ''' </summary>
     Public Sub Cut_Filename()
         Dim p1, P2, P3 As Integer
         P1 = Len(SelectedFile)
         For P2 = P1 - 1 To 0 Step -1
-            If SelectedFile.Substring(P2, 1) = "\" Then
+            If SelectedFile.Substring(P2, 1) = "\" Or SelectedFile.Substring(P2, 1) = "/" Then
                 CuttedFN = Microsoft.VisualBasic.Right(SelectedFile, P1 - 1 - P2)
                 Exit For
             End If
@@ -2062,7 +2062,7 @@ ErrX:
         MaxNumFN = 1
         If SelOpt = 1 Then
             ' The optional gap must lie in 0.05..2, otherwise the previous maxGap stays. maxGap is
-            ' restored after the run.
+            ' restored after the run, and the program ends as after the other jobs.
             Dim OldGap As Double = maxGap
             If F1 > 1 Then
                 maxGap = Val(LTX(2))
@@ -2073,6 +2073,7 @@ ErrX:
             WithArgs = True
             Gap_Fill()
             maxGap = OldGap
+            End
         End If
         If SelOpt = 2 Then
             If F1 < 2 Then
@@ -2186,6 +2187,7 @@ ErrX4:
                     End If
                     On Error GoTo 0
                 Next I
+                NumFN = MaxNumFN - 1
                 WithArgs = True
                 Find_Max()
                 frmPicture.Show()
@@ -2215,6 +2217,7 @@ ErrX5:
                     End If
                     On Error GoTo 0
                 Next I
+                NumFN = MaxNumFN - 1
                 WithArgs = True
                 Find_Max()
                 frmPicture.Show()

@@ -1,0 +1,109 @@
+Imports System.Diagnostics
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Work folders, the built program run as a process, and message boxes closed while code runs.
+''' </summary>
+Public Module Helpers
+    Private ReadOnly ProgDir As String = AppDomain.CurrentDomain.BaseDirectory
+
+    ''' <summary>
+    ''' A new folder with border, text, pict and data subfolders, a copy of the program in prog, and
+    ''' a Border.ini there with a gap setting of 0.5. The program's folder settings are set to it too.
+    ''' </summary>
+    Public Function NewWork() As String
+        Dim W As String = Path.Combine(Path.GetTempPath(), "bordertest_" & Guid.NewGuid().ToString("N"))
+        For Each D In {"border", "text", "pict", "data", "prog"}
+            Directory.CreateDirectory(Path.Combine(W, D))
+        Next
+        For Each F In Directory.GetFiles(ProgDir)
+            If F.EndsWith(".dll") Or F.EndsWith("BORDER2017.exe") Then File.Copy(F, Path.Combine(W, "prog", Path.GetFileName(F)))
+        Next
+        File.WriteAllLines(Path.Combine(W, "prog", "Border.ini"), {W & "/border", W & "/text", W & "/pict", "0.5"})
+        BorderPath = W & "/border"
+        TextPath = W & "/text"
+        PicturePath = W & "/pict"
+        maxGap = 0.5
+        WithArgs = False
+        Return W
+    End Function
+
+    ''' <summary>
+    ''' Runs the work folder's copy of the program with one argument string and waits for it to end.
+    ''' Returns False when it is still running after Seconds; it is then killed.
+    ''' </summary>
+    Public Function RunProgram(W As String, Args As String, Optional Seconds As Integer = 90) As Boolean
+        Dim P As New ProcessStartInfo("mono", """" & Path.Combine(W, "prog", "BORDER2017.exe") & """ """ & Args & """")
+        P.UseShellExecute = False
+        P.EnvironmentVariables("MONO_IOMAP") = "all"
+        Using Pr As Process = Process.Start(P)
+            If Pr.WaitForExit(Seconds * 1000) Then Return True
+            Pr.Kill()
+            Return False
+        End Using
+    End Function
+
+    ''' <summary>
+    ''' Starts the program with an argument string and leaves it running.
+    ''' </summary>
+    Public Function StartProgram(W As String, Args As String) As Process
+        Dim P As New ProcessStartInfo("mono", """" & Path.Combine(W, "prog", "BORDER2017.exe") & """ """ & Args & """")
+        P.UseShellExecute = False
+        P.EnvironmentVariables("MONO_IOMAP") = "all"
+        Return Process.Start(P)
+    End Function
+
+    Public Function WriteLine(W As String, Name As String, ParamArray Coo As Double()) As String
+        Dim L As New List(Of String)
+        For I = 0 To Coo.Length - 1 Step 2
+            L.Add(OutFormat(Coo(I), Coo(I + 1)))
+        Next
+        Dim F As String = Path.Combine(W, "data", Name)
+        File.WriteAllLines(F, L)
+        Return F
+    End Function
+
+    ''' <summary>
+    ''' The "lon lat" points of a text file written by the program.
+    ''' </summary>
+    Public Function ReadPoints(F As String) As List(Of Double())
+        Return File.ReadAllLines(F).Where(Function(L) L.Trim(ChrW(&HFEFF)) <> "").Select(Function(L) L.Trim(ChrW(&HFEFF)).Split(" "c).Select(Function(X) Double.Parse(X, Globalization.CultureInfo.InvariantCulture)).ToArray()).ToList()
+    End Function
+
+    ''' <summary>
+    ''' Runs A while a timer closes each message box it shows, and returns the boxes' texts.
+    ''' </summary>
+    Public Function Answering(A As Action) As List(Of String)
+        Dim Texts As New List(Of String)
+        Dim T As New Timer With {.Interval = 100}
+        AddHandler T.Tick, Sub()
+                               For Each F As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                   If F.GetType().Name = "MessageBoxForm" Then
+                                       Texts.Add(String.Join(" ", F.GetType().GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Where(Function(X) X.FieldType Is GetType(String)).Select(Function(X) CStr(X.GetValue(F)))))
+                                       F.Close()
+                                   End If
+                               Next
+                           End Sub
+        T.Start()
+        Try
+            A()
+            Application.DoEvents()
+        Finally
+            T.Stop()
+            T.Dispose()
+        End Try
+        Return Texts
+    End Function
+
+    ''' <summary>
+    ''' Handles window events for a while, until Done gives True or Seconds pass.
+    ''' </summary>
+    Public Sub Pump(Done As Func(Of Boolean), Optional Seconds As Integer = 30)
+        Dim Until As Date = Now.AddSeconds(Seconds)
+        While Not Done() And Now < Until
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        End While
+    End Sub
+End Module
