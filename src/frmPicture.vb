@@ -810,7 +810,8 @@ Public Class frmPicture
         Dim area As New Rectangle(e.MarginBounds.Left, e.MarginBounds.Top, e.MarginBounds.Width, e.MarginBounds.Height)
         ' The copy is stretched to the margin rectangle, so its aspect ratio is not kept.
         g.DrawImage(image, area)
-        g.Dispose()
+        ' e.Graphics belongs to the print controller, which still uses it to end the page, so it is
+        ' not disposed here.
     End Sub
 
 
