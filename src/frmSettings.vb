@@ -433,7 +433,9 @@ Public Class frmSettings
 
                 End If
 
-                If ret = "" Then
+                ' Mono's Dir misses a top-level folder typed with a backslash ("\tmp"), so
+                ' Directory.Exists is asked as well.
+                If ret = "" AndAlso Not IO.Directory.Exists(BorderPath.Substring(0, i - 1)) Then
 
                     MkDir(BorderPath.Substring(0, i - 1))
 
@@ -445,7 +447,7 @@ Public Class frmSettings
 
                     ret = Dir(BorderPath.Substring(0, i - 1), FileAttribute.Directory)
 
-                    If ret = "" Then
+                    If ret = "" AndAlso Not IO.Directory.Exists(BorderPath.Substring(0, i - 1)) Then
 
                         MkDir(BorderPath.Substring(0, i - 1))
 

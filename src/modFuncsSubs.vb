@@ -31,8 +31,9 @@ Module modFuncsSubs
                     Try
                         FO = Dir(LT, vbDirectory)
                         ' Levels that already exist are skipped, and only missing ones are
-                        ' created.
-                        If FO = "" Then MkDir(LT)
+                        ' created. Mono's Dir misses a top-level folder typed with a backslash
+                        ' ("\tmp"), so Directory.Exists is asked as well.
+                        If FO = "" And Not Directory.Exists(LT) Then MkDir(LT)
                         p0 = p1 + 1
                         p1 = InStr(p0, DS, "\", CompareMethod.Text)
                         If p1 = 0 Then
@@ -40,7 +41,7 @@ Module modFuncsSubs
                         Else
                             LT = Left(DS, p1 - 1)
                             FO = Dir(LT, vbDirectory)
-                            If FO = "" Then MkDir(LT)
+                            If FO = "" And Not Directory.Exists(LT) Then MkDir(LT)
                         End If
                     Catch ExcV As Exception
                         Sc = False
