@@ -1,0 +1,131 @@
+Imports System.Drawing
+
+''' <summary>
+''' Jobs run as their users run them from another application: the built program with one argument
+''' string, reading the files it wrote.
+''' </summary>
+Public Class CommandLineTests
+    Private ReadOnly W As String = NewWork()
+
+    Private Function Km(A As Double(), B As Double()) As Double
+        Return FDistance(A(1), A(0), B(1), B(0))
+    End Function
+
+    <Fact>
+    Public Sub GapFillingFollowsTheSettingAndTheArgument()
+        Dim F As String = WriteLine(W, "gap.txt", 8.0, 47.0, 8.01, 47.008, 8.02, 47.01)
+        Dim Out As String = Path.Combine(W, "text", "gap.txt_gaps_filled.txt")
+        Assert.True(RunProgram(W, "1;" & F & ";0.3"))
+        Dim P3 = ReadPoints(Out)
+        Assert.True(RunProgram(W, "1;" & F))
+        Dim P5 = ReadPoints(Out)
+        For I = 1 To P3.Count - 1
+            Assert.True(Km(P3(I - 1), P3(I)) <= 0.3)
+        Next
+        For I = 1 To P5.Count - 1
+            Assert.True(Km(P5(I - 1), P5(I)) <= 0.5)
+        Next
+        Assert.True(P3.Count > P5.Count)
+        Assert.Equal({8.02, 47.01}, P3.Last())
+    End Sub
+
+    <Fact>
+    Public Sub XkmLinesOfAClosedLineKeepTheirDistance()
+        Dim C As New List(Of Double)
+        For Each Corner In {({8.0, 47.0}), ({8.6, 47.0}), ({8.6, 47.4}), ({8.0, 47.4})}
+            C.AddRange(Corner)
+        Next
+        ' Points every 0.01 degree along the sides of the rectangle, the last equal to the first.
+        Dim Ring As New List(Of Double)
+        For S = 0 To 3
+            Dim A = C.Skip(2 * S).Take(2).ToArray(), B = C.Skip(2 * ((S + 1) Mod 4)).Take(2).ToArray()
+            Dim Steps As Integer = CInt(Math.Max(Math.Abs(B(0) - A(0)), Math.Abs(B(1) - A(1))) / 0.01)
+            For I = 0 To Steps - 1
+                Ring.Add(A(0) + (B(0) - A(0)) * I / Steps)
+                Ring.Add(A(1) + (B(1) - A(1)) * I / Steps)
+            Next
+        Next
+        Ring.Add(8.0)
+        Ring.Add(47.0)
+        Dim F As String = WriteLine(W, "ring.txt", Ring.ToArray())
+        Dim Inp = ReadPoints(F)
+        Assert.True(RunProgram(W, "2;" & F & ";15"))
+        For Each Side In {"_015_CW.txt", "_015_CCW.txt"}
+            Dim P = ReadPoints(Path.Combine(W, "text", "ring.txt" & Side))
+            Assert.NotEmpty(P)
+            For Each X In P
+                Assert.InRange(Inp.Min(Function(I) Km(I, X)), 14.5, 15.5)
+            Next
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub HcmFileFromTheCommandLineTurnsBackIntoText()
+        Dim C As New List(Of Double)
+        For I = 0 To 22
+            C.AddRange({9.0 + 0.01 * I, 46.0 + 0.005 * I})
+        Next
+        Dim F As String = WriteLine(W, "h.txt", C.ToArray())
+        Assert.True(RunProgram(W, "3;" & F & ";d;AUT;015"))
+        Dim H As String = Path.Combine(W, "border", "D__AUT.015")
+        Assert.Equal(3 * 176, New FileInfo(H).Length)
+        Assert.True(RunProgram(W, "9;" & H))
+        Dim Inp = ReadPoints(F), P = ReadPoints(Path.Combine(W, "text", "D__AUT.015_from_HCM_format.txt"))
+        Assert.True(P.Count >= 18)
+        Dim Last As Integer = -1
+        For Each X In P
+            Dim I As Integer = Inp.FindIndex(Function(Y) Math.Abs(Y(0) - X(0)) < 0.000000011 And Math.Abs(Y(1) - X(1)) < 0.000000011)
+            Assert.True(I > Last)
+            Last = I
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub LatLonReversedSwapsTheColumns()
+        Dim F As String = WriteLine(W, "r.txt", 8.5, 47.25, 8.6, 47.3)
+        Assert.True(RunProgram(W, "10;" & F))
+        Dim P = ReadPoints(Path.Combine(W, "text", "r.txt_Lat_Lon_reversed.txt"))
+        Assert.Equal({47.25, 8.5}, P(0))
+        Assert.Equal({47.3, 8.6}, P(1))
+    End Sub
+
+    <Fact>
+    Public Sub TwoLinesAreJoinedAtTheirSharedEnd()
+        Dim A As String = WriteLine(W, "a.txt", 8.0, 47.0, 8.01, 47.0, 8.02, 47.0)
+        Dim B As String = WriteLine(W, "b.txt", 8.02, 47.0, 8.03, 47.01)
+        Assert.True(RunProgram(W, "11;" & A & ";" & B))
+        Dim P = ReadPoints(Path.Combine(W, "text", "a.txtb.txt.txt"))
+        Assert.Equal({8.0, 8.01, 8.02, 8.03}, P.Select(Function(X) X(0)))
+    End Sub
+
+    <Fact>
+    Public Sub EveryFileOnTheCommandLineIsDrawn()
+        Dim A As String = WriteLine(W, "near.txt", 8.0, 47.0, 8.2, 47.1, 8.5, 47.3)
+        Dim B As String = WriteLine(W, "far.txt", 9.0, 46.0, 9.1, 46.05, 9.2, 46.1)
+        ' The second file is drawn in red: it shows only if the bounds and the drawing take it in.
+        Dim Red As Boolean = False
+        Using P = StartProgram(W, "4;" & A & ";" & B)
+            Try
+                Dim Screen As Rectangle = Windows.Forms.Screen.PrimaryScreen.Bounds
+                Dim Until As Date = Now.AddSeconds(40)
+                While Not Red And Now < Until
+                    Threading.Thread.Sleep(1000)
+                    Using Shot As New Bitmap(Screen.Width, Screen.Height)
+                        Using G As Graphics = Graphics.FromImage(Shot)
+                            G.CopyFromScreen(0, 0, 0, 0, Screen.Size)
+                        End Using
+                        For X = 0 To Shot.Width * 0.64 Step 2
+                            For Y = Shot.Height * 0.12 To Shot.Height * 0.88 Step 1
+                                If Shot.GetPixel(X, Y).ToArgb() = Color.Red.ToArgb() Then Red = True : Exit For
+                            Next
+                            If Red Then Exit For
+                        Next
+                    End Using
+                End While
+            Finally
+                P.Kill()
+            End Try
+        End Using
+        Assert.True(Red)
+    End Sub
+End Class
