@@ -9,7 +9,7 @@ Public Class frmHCMdata
     ''' three digits, so 15 gives "015".
     ''' </summary>
     Private Sub ButtonOk_Click(sender As Object, e As EventArgs) Handles ButtonOk.Click
-        Dim Kind As String
+        Dim Kind As String = ""
         If RadioButton1.Checked Then Kind = "000"
         If RadioButton2.Checked Then Kind = "CBR"
         If RadioButton3.Checked Then Kind = "ALL"

@@ -107,3 +107,24 @@ Public Module Helpers
         End While
     End Sub
 End Module
+
+''' <summary>
+''' The program's default form instances, as its own code reaches them.
+''' </summary>
+Friend Module Interactive
+    Public Function Forms() As BORDER2017.My.MyProject.MyForms
+        Return BORDER2017.My.MyProject.Forms
+    End Function
+
+    ''' <summary>
+    ''' Shows the main window once, as the program starts, with no Border.ini beside the test host,
+    ''' so that its Shown handler has run (opening the settings form) before a test sets the folders.
+    ''' </summary>
+    Public Sub Started()
+        If Forms().frmSelection.Visible Or Forms().frmSettings.Visible Then Exit Sub
+        File.Delete(Path.Combine(Application.StartupPath, "Border.ini"))
+        Forms().frmSelection.Show()
+        Pump(Function() Forms().frmSettings.Visible)
+        Forms().frmSettings.Hide()
+    End Sub
+End Module
