@@ -214,7 +214,9 @@ Public Class frmSelection
                     NumFN = NumFN + 1
                 Loop While NumFN <= 1
                 Me.Close()
-                ' Find_Max runs before CombFiles, once both file names are stored in FNx.
+                ' Find_Max runs before CombFiles, once both file names are stored in FNx. The loop
+                ' leaves NumFN one past the last file, so it becomes 1, the index of the second.
+                NumFN = NumFN - 1
                 Find_Max()
                 CombFiles()
             End If
