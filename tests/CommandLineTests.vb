@@ -61,11 +61,7 @@ Public Class CommandLineTests
 
     <Fact>
     Public Sub HcmFileFromTheCommandLineTurnsBackIntoText()
-        Dim C As New List(Of Double)
-        For I = 0 To 22
-            C.AddRange({9.0 + 0.01 * I, 46.0 + 0.005 * I})
-        Next
-        Dim F As String = WriteLine(W, "h.txt", C.ToArray())
+        Dim F As String = WriteLine(W, "h.txt", Points(23, 9.0, 46.0, 0.01, 0.005))
         Assert.True(RunProgram(W, "3;" & F & ";d;AUT;015"))
         Dim H As String = Path.Combine(W, "border", "D__AUT.015")
         Assert.Equal(3 * 176, New FileInfo(H).Length)

@@ -13,22 +13,14 @@ Public Class FormTests
 
     <Fact>
     Public Sub XkmLinesOfAnOpenLineShowProgressAndTheMap()
-        Dim C As New List(Of Double)
-        For I = 0 To 100
-            C.AddRange({8.0 + 0.005 * I, 47.0 + 0.003 * I})
-        Next
-        Dim F As String = WriteLine(W, "open.txt", C.ToArray())
+        Dim F As String = WriteLine(W, "open.txt", Points(101, 8.0, 47.0, 0.005, 0.003))
         SelectedFile = F
         SelOpt = 2
-        Dim Seen As Boolean = False
         Answering(Sub()
                       Calc_x_km_lines()
                       Forms().frmx_km_Distance.ComboBox1.Text = "15"
                       Forms().frmx_km_Distance.ButtonOk.PerformClick()
-                      Pump(Function()
-                               Seen = Seen Or Forms().frmProgress.Label4.Text.EndsWith("% done")
-                               Return Forms().frmPicture.Visible
-                           End Function)
+                      Pump(Function() Forms().frmPicture.Visible)
                   End Sub)
         Assert.True(Forms().frmPicture.Visible)
         Assert.Equal(2, NumFN)
@@ -56,7 +48,7 @@ Public Class FormTests
         Forms().frmCooText.ButtonReturn.PerformClick()
         Assert.True(Forms().frmSelection.Visible)
 
-        FNx(0) = WriteLine(W, "many.txt", Enumerable.Range(0, 15).SelectMany(Function(I) {9.0 + 0.01 * I, 46.0}).ToArray())
+        FNx(0) = WriteLine(W, "many.txt", Points(15, 9.0, 46.0, 0.01, 0))
         MaxNumFN = 1
         HCM_Ending = "000"
         CountryFrom = "D__"
@@ -73,11 +65,7 @@ Public Class FormTests
 
     <Fact>
     Public Sub HcmFileIsNamedAndWrittenFromTheForms()
-        Dim C As New List(Of Double)
-        For I = 0 To 22
-            C.AddRange({8.0 + 0.013 * I, 47.0 + 0.007 * I})
-        Next
-        Dim Inp = ReadPoints(WriteLine(W, "b23.txt", C.ToArray()))
+        Dim Inp = ReadPoints(WriteLine(W, "b23.txt", Points(23, 8.0, 47.0, 0.013, 0.007)))
         Dim K = Forms().frmHCMdata
         K.Show()
         K.RadioButton4.Checked = True
@@ -184,14 +172,16 @@ Public Class FormTests
     Public Sub SettingsAreSavedBesideTheProgram()
         Dim S = Forms().frmSettings
         S.Show()
-        S.TextBox1.Text = W & "/border"
+        ' A missing border folder typed with backslashes from the root is offered and created.
+        S.TextBox1.Text = W.Replace("/", "\") & "\nb"
         S.TextBox2.Text = "0,3"
         S.TextBox3.Text = W & "/text"
         S.TextBox4.Text = W & "/pict"
         Dim Ini As String = Path.Combine(Application.StartupPath, "Border.ini")
         Try
             Answering(Sub() S.ButtonSave.PerformClick())
-            Assert.Equal({W & "/border", W & "/text", W & "/pict", "0.3"}, File.ReadAllLines(Ini))
+            Assert.Equal({W.Replace("/", "\") & "\nb", W & "/text", W & "/pict", "0.3"}, File.ReadAllLines(Ini))
+            Assert.True(Directory.Exists(W & "/nb"))
             Assert.Equal(0.3, maxGap)
         Finally
             File.Delete(Ini)

@@ -34,10 +34,7 @@ Public Module Helpers
     ''' Returns False when it is still running after Seconds; it is then killed.
     ''' </summary>
     Public Function RunProgram(W As String, Args As String, Optional Seconds As Integer = 90) As Boolean
-        Dim P As New ProcessStartInfo("mono", """" & Path.Combine(W, "prog", "BORDER2017.exe") & """ """ & Args & """")
-        P.UseShellExecute = False
-        P.EnvironmentVariables("MONO_IOMAP") = "all"
-        Using Pr As Process = Process.Start(P)
+        Using Pr As Process = StartProgram(W, Args)
             If Pr.WaitForExit(Seconds * 1000) Then Return True
             Pr.Kill()
             Return False
@@ -52,6 +49,13 @@ Public Module Helpers
         P.UseShellExecute = False
         P.EnvironmentVariables("MONO_IOMAP") = "all"
         Return Process.Start(P)
+    End Function
+
+    ''' <summary>
+    ''' N points "lon lat" in a straight run from (Lon, Lat), stepping DLon and DLat.
+    ''' </summary>
+    Public Function Points(N As Integer, Lon As Double, Lat As Double, DLon As Double, DLat As Double) As Double()
+        Return Enumerable.Range(0, N).SelectMany(Function(I) {Lon + DLon * I, Lat + DLat * I}).ToArray()
     End Function
 
     Public Function WriteLine(W As String, Name As String, ParamArray Coo As Double()) As String
