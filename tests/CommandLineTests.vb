@@ -31,22 +31,8 @@ Public Class CommandLineTests
 
     <Fact>
     Public Sub XkmLinesOfAClosedLineKeepTheirDistance()
-        Dim C As New List(Of Double)
-        For Each Corner In {({8.0, 47.0}), ({8.6, 47.0}), ({8.6, 47.4}), ({8.0, 47.4})}
-            C.AddRange(Corner)
-        Next
-        ' Points every 0.01 degree along the sides of the rectangle, the last equal to the first.
-        Dim Ring As New List(Of Double)
-        For S = 0 To 3
-            Dim A = C.Skip(2 * S).Take(2).ToArray(), B = C.Skip(2 * ((S + 1) Mod 4)).Take(2).ToArray()
-            Dim Steps As Integer = CInt(Math.Max(Math.Abs(B(0) - A(0)), Math.Abs(B(1) - A(1))) / 0.01)
-            For I = 0 To Steps - 1
-                Ring.Add(A(0) + (B(0) - A(0)) * I / Steps)
-                Ring.Add(A(1) + (B(1) - A(1)) * I / Steps)
-            Next
-        Next
-        Ring.Add(8.0)
-        Ring.Add(47.0)
+        ' Points every 0.01 degree along the sides of a rectangle, the last equal to the first.
+        Dim Ring = Points(60, 8.0, 47.0, 0.01, 0).Concat(Points(40, 8.6, 47.0, 0, 0.01)).Concat(Points(60, 8.6, 47.4, -0.01, 0)).Concat(Points(40, 8.0, 47.4, 0, -0.01)).Concat({8.0, 47.0})
         Dim F As String = WriteLine(W, "ring.txt", Ring.ToArray())
         Dim Inp = ReadPoints(F)
         Assert.True(RunProgram(W, "2;" & F & ";15"))
