@@ -298,6 +298,11 @@ Public Class frmSelection
     ''' frmSettings and returns before an option is preselected.
     ''' </summary>
     Private Sub frmSelection_Shown(sender As Object, e As EventArgs) Handles Me.Shown
+        ' Windows raises Shown only the first time the form is shown, but Mono raises it on every
+        ' Show, which would run a rejected argument string again and again.
+        Static ShownBefore As Boolean
+        If ShownBefore Then Exit Sub
+        ShownBefore = True
         ' The first line of BorderPath.txt holds the last used folder. "C:" is used when the file
         ' is absent or unreadable.
         Dim SPath As String = Application.StartupPath & "\BorderPath.txt"
