@@ -1439,8 +1439,9 @@ EndRead:
         End If
         SEC1 = Format(SEC, "00.0")
         ' Rounding to one decimal can produce 60.0, for example from 59.96 s. This catches that
-        ' text in its comma-decimal form and carries it into the minutes.
-        If SEC1 = "60,0" Then
+        ' text with a comma or a dot decimal, as the culture writes it, and carries it into the
+        ' minutes.
+        If SEC1 = "60,0" Or SEC1 = "60.0" Then
             SEC1 = "00,0"
             EastS = EastS + 1
         End If
@@ -1472,7 +1473,7 @@ EndRead:
             NortS = NortS + 1
         End If
         SEC3 = Format(SEC2, "00.0")
-        If SEC3 = "60,0" Then
+        If SEC3 = "60,0" Or SEC3 = "60.0" Then
             SEC3 = "00,0"
             NortS = NortS + 1
         End If
