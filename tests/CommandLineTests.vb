@@ -81,6 +81,39 @@ Public Class CommandLineTests
     End Sub
 
     <Fact>
+    Public Sub RejectedArgumentsShowTheirMessageAndThenTheMainWindow()
+        Dim F As String = WriteLine(W, "ok.txt", 8.0, 47.0, 8.1, 47.1)
+        Dim NewWindow = Function(Title As String, Known As String()) As String
+                            Dim Until As Date = Now.AddSeconds(30)
+                            While Now < Until
+                                Dim Id As String = Xdotool("search --onlyvisible --name ^" & Title & "$").Except(Known).FirstOrDefault()
+                                If Id IsNot Nothing Then Return Id
+                                Threading.Thread.Sleep(300)
+                            End While
+                            Return Nothing
+                        End Function
+        For Each Args In {"12;" & F, "6;" & W & "/data/none.txt", "2;" & F & ";abc", "3;" & F & ";d;aut;12a"}
+            Dim Before As String() = Xdotool("search --onlyvisible --name ^Selection$")
+            Using P = StartProgram(W, Args)
+                Try
+                    Dim Box As String = NewWindow("BORDER2017", {})
+                    Assert.True(Box IsNot Nothing, Args)
+                    Xdotool("windowactivate --sync " & Box & " key Return")
+                    Assert.True(NewWindow("Selection", Before) IsNot Nothing, Args)
+                    ' The message is shown once.
+                    Threading.Thread.Sleep(1500)
+                    Assert.Empty(Xdotool("search --onlyvisible --name ^BORDER2017$"))
+                    Assert.False(P.HasExited)
+                Finally
+                    P.Kill()
+                End Try
+            End Using
+        Next
+        Assert.Empty(Directory.GetFiles(Path.Combine(W, "text")))
+        Assert.Empty(Directory.GetFiles(Path.Combine(W, "border")))
+    End Sub
+
+    <Fact>
     Public Sub EveryFileOnTheCommandLineIsDrawn()
         Dim A As String = WriteLine(W, "near.txt", 8.0, 47.0, 8.2, 47.1, 8.5, 47.3)
         Dim B As String = WriteLine(W, "far.txt", 9.0, 46.0, 9.1, 46.05, 9.2, 46.1)

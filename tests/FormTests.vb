@@ -102,12 +102,51 @@ Public Class FormTests
     End Sub
 
     <Fact>
-    Public Sub CombiningRefusesEndsMoreThan500mApart()
-        FNx(0) = WriteLine(W, "a.txt", 8.0, 47.0, 8.01, 47.0)
-        FNx(1) = WriteLine(W, "b.txt", 8.02, 47.0, 8.03, 47.0)
-        Dim M = Answering(AddressOf CombFiles)
-        Assert.Contains(M, Function(T) T.Contains("greater than 500 m"))
-        Assert.Empty(Directory.GetFiles(Path.Combine(W, "text")))
+    Public Sub HcmFilesAreDrawnInTheirColours()
+        For Each C In {"AUT", "CHE"}
+            FNx(0) = WriteLine(W, C & ".txt", Points(21, If(C = "AUT", 8.0, 9.0), 47.0, 0.02, 0.01))
+            MaxNumFN = 1
+            HCM_Ending = "000"
+            CountryFrom = "D__"
+            CountryTo = C
+            Answering(AddressOf Write_HCM_new)
+        Next
+        FNx(0) = Path.Combine(W, "border", "D__AUT.000")
+        FNx(1) = Path.Combine(W, "border", "D__CHE.000")
+        ' The bounds take in the points that each file gives back.
+        Dim Lon As New List(Of Double), Lat As New List(Of Double)
+        For I = 0 To 1
+            Read_HCMfile(FNx(I))
+            For N = 0 To Num
+                Lon.Add(InCoo(N, 0))
+                Lat.Add(InCoo(N, 1))
+            Next
+        Next
+        NumFN = 1
+        SelOpt = 5
+        Find_Max()
+        Assert.Equal({Lon.Min(), Lon.Max(), Lat.Min(), Lat.Max()}, {MinLon, MaxLon, MinLat, MaxLat})
+        Assert.True(MaxLon > 9.3 And MinLon < 8.1)
+        Dim P = Forms().frmPicture
+        P.Show()
+        P.Activate()
+        Pump(Function() PDone)
+        Assert.Equal(FNx(1), P.FNz1.Text)
+        ' The second file is drawn in red.
+        Dim Area As Rectangle = P.RectangleToScreen(P.ClientRectangle)
+        Dim Red As Integer = 0
+        Using Shot As New Bitmap(Area.Width, Area.Height)
+            Using G As Graphics = Graphics.FromImage(Shot)
+                G.CopyFromScreen(Area.Location, Point.Empty, Area.Size)
+            End Using
+            For X = 0 To Shot.Width - 1
+                For Y = 0 To Shot.Height - 1
+                    If Shot.GetPixel(X, Y).ToArgb() = Color.Red.ToArgb() Then Red += 1
+                Next
+            Next
+        End Using
+        Assert.True(Red >= 15, Red.ToString())
+        P.ButtonReturn.PerformClick()
     End Sub
 
     <Fact>

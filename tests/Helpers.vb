@@ -52,6 +52,18 @@ Public Module Helpers
     End Function
 
     ''' <summary>
+    ''' Runs xdotool, which finds and works other processes' windows, and returns its output lines.
+    ''' </summary>
+    Public Function Xdotool(Args As String) As String()
+        Dim P As New ProcessStartInfo("xdotool", Args) With {.UseShellExecute = False, .RedirectStandardOutput = True}
+        Using Pr As Process = Process.Start(P)
+            Dim Lines As String() = Pr.StandardOutput.ReadToEnd().Split({ChrW(10)}, StringSplitOptions.RemoveEmptyEntries)
+            Pr.WaitForExit()
+            Return Lines
+        End Using
+    End Function
+
+    ''' <summary>
     ''' N points "lon lat" in a straight run from (Lon, Lat), stepping DLon and DLat.
     ''' </summary>
     Public Function Points(N As Integer, Lon As Double, Lat As Double, DLon As Double, DLat As Double) As Double()
