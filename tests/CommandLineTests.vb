@@ -84,13 +84,12 @@ Public Class CommandLineTests
     Public Sub RejectedArgumentsShowTheirMessageAndThenTheMainWindow()
         Dim F As String = WriteLine(W, "ok.txt", 8.0, 47.0, 8.1, 47.1)
         Dim NewWindow = Function(Title As String, Known As String()) As String
-                            Dim Until As Date = Now.AddSeconds(30)
-                            While Now < Until
-                                Dim Id As String = Xdotool("search --onlyvisible --name ^" & Title & "$").Except(Known).FirstOrDefault()
-                                If Id IsNot Nothing Then Return Id
-                                Threading.Thread.Sleep(300)
-                            End While
-                            Return Nothing
+                            Dim Id As String = Nothing
+                            Pump(Function()
+                                     Id = Xdotool("search --onlyvisible --name ^" & Title & "$").Except(Known).FirstOrDefault()
+                                     Return Id IsNot Nothing
+                                 End Function)
+                            Return Id
                         End Function
         For Each Args In {"12;" & F, "6;" & W & "/data/none.txt", "2;" & F & ";abc", "3;" & F & ";d;aut;12a"}
             Dim Before As String() = Xdotool("search --onlyvisible --name ^Selection$")
@@ -122,21 +121,12 @@ Public Class CommandLineTests
         Using P = StartProgram(W, "4;" & A & ";" & B)
             Try
                 Dim Screen As Rectangle = Windows.Forms.Screen.PrimaryScreen.Bounds
-                Dim Until As Date = Now.AddSeconds(40)
-                While Not Red And Now < Until
-                    Threading.Thread.Sleep(1000)
-                    Using Shot As New Bitmap(Screen.Width, Screen.Height)
-                        Using G As Graphics = Graphics.FromImage(Shot)
-                            G.CopyFromScreen(0, 0, 0, 0, Screen.Size)
-                        End Using
-                        For X = 0 To Shot.Width * 0.64 Step 2
-                            For Y = Shot.Height * 0.12 To Shot.Height * 0.88 Step 1
-                                If Shot.GetPixel(X, Y).ToArgb() = Color.Red.ToArgb() Then Red = True : Exit For
-                            Next
-                            If Red Then Exit For
-                        Next
-                    End Using
-                End While
+                Dim Map As New Rectangle(0, Screen.Height * 0.12, Screen.Width * 0.64, Screen.Height * 0.76)
+                Pump(Function()
+                         Threading.Thread.Sleep(1000)
+                         Red = RedPixels(Map) > 0
+                         Return Red
+                     End Function, 40)
             Finally
                 P.Kill()
             End Try

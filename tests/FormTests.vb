@@ -133,18 +133,7 @@ Public Class FormTests
         Pump(Function() PDone)
         Assert.Equal(FNx(1), P.FNz1.Text)
         ' The second file is drawn in red.
-        Dim Area As Rectangle = P.RectangleToScreen(P.ClientRectangle)
-        Dim Red As Integer = 0
-        Using Shot As New Bitmap(Area.Width, Area.Height)
-            Using G As Graphics = Graphics.FromImage(Shot)
-                G.CopyFromScreen(Area.Location, Point.Empty, Area.Size)
-            End Using
-            For X = 0 To Shot.Width - 1
-                For Y = 0 To Shot.Height - 1
-                    If Shot.GetPixel(X, Y).ToArgb() = Color.Red.ToArgb() Then Red += 1
-                Next
-            Next
-        End Using
+        Dim Red As Integer = RedPixels(P.RectangleToScreen(P.ClientRectangle))
         Assert.True(Red >= 15, Red.ToString())
         P.ButtonReturn.PerformClick()
     End Sub

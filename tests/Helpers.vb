@@ -1,4 +1,5 @@
 Imports System.Diagnostics
+Imports System.Drawing
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
@@ -49,6 +50,24 @@ Public Module Helpers
         P.UseShellExecute = False
         P.EnvironmentVariables("MONO_IOMAP") = "all"
         Return Process.Start(P)
+    End Function
+
+    ''' <summary>
+    ''' Counts the pure red pixels on the screen within Area.
+    ''' </summary>
+    Public Function RedPixels(Area As Rectangle) As Integer
+        Dim Red As Integer = 0
+        Using Shot As New Bitmap(Area.Width, Area.Height)
+            Using G As Graphics = Graphics.FromImage(Shot)
+                G.CopyFromScreen(Area.Location, Point.Empty, Area.Size)
+            End Using
+            For X = 0 To Shot.Width - 1
+                For Y = 0 To Shot.Height - 1
+                    If Shot.GetPixel(X, Y).ToArgb() = Color.Red.ToArgb() Then Red += 1
+                Next
+            Next
+        End Using
+        Return Red
     End Function
 
     ''' <summary>
