@@ -109,8 +109,6 @@ Module modFuncsSubs
                 ' The loop stops at Num - 1 because each step also reads point I + 1, and the last
                 ' point is written after the loop.
                 For I = 0 To Num - 1
-                    TST = OutFormat(InCoo(I, 0), InCoo(I, 1))
-                    SW.WriteLine(TST)
                     ' FDirection, FDistance and NewPointCoordinates take latitude before
                     ' longitude, so columns 1 and 0 are passed in that order.
                     DIRE = FDirection(InCoo(I, 1), InCoo(I, 0), InCoo(I + 1, 1), InCoo(I + 1, 0))

@@ -19,11 +19,12 @@ Public Class CommandLineTests
         Dim P3 = ReadPoints(Out)
         Assert.True(RunProgram(W, "1;" & F))
         Dim P5 = ReadPoints(Out)
+        ' No point is written twice: every segment has a length.
         For I = 1 To P3.Count - 1
-            Assert.True(Km(P3(I - 1), P3(I)) <= 0.3)
+            Assert.InRange(Km(P3(I - 1), P3(I)), 0.001, 0.3)
         Next
         For I = 1 To P5.Count - 1
-            Assert.True(Km(P5(I - 1), P5(I)) <= 0.5)
+            Assert.InRange(Km(P5(I - 1), P5(I)), 0.001, 0.5)
         Next
         Assert.True(P3.Count > P5.Count)
         Assert.Equal({8.02, 47.01}, P3.Last())
