@@ -213,7 +213,7 @@ Public Class frmSelection
                     FNx(NumFN) = SelectedFile
                     NumFN = NumFN + 1
                 Loop While NumFN <= 1
-                Me.Close()
+                Me.Hide()
                 ' Find_Max runs before CombFiles, once both file names are stored in FNx. The loop
                 ' leaves NumFN one past the last file, so it becomes 1, the index of the second.
                 NumFN = NumFN - 1

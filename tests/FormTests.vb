@@ -217,6 +217,39 @@ Public Class FormTests
     End Sub
 
     <Fact>
+    Public Sub TwoLinesAreCombinedFromTheMainWindow()
+        Dim Files As New Queue(Of String)({WriteLine(W, "b.txt", 8.02, 47.0, 8.03, 47.01), WriteLine(W, "a.txt", 8.0, 47.0, 8.01, 47.0, 8.02, 47.0)})
+        ' Each file dialog gets its file typed into the name box and is answered with Open.
+        Dim T As New Timer With {.Interval = 200}
+        AddHandler T.Tick, Sub()
+                               For Each D As Form In Application.OpenForms.Cast(Of Form).Where(Function(X) X.Text.StartsWith("Please select")).ToList()
+                                   Dim C = Controls(D).ToList()
+                                   C.OfType(Of ComboBox).First(Function(X) X.DropDownStyle = ComboBoxStyle.DropDown).Text = Files.Dequeue()
+                                   C.OfType(Of Button).First(Function(X) X.Text = "Open").PerformClick()
+                               Next
+                           End Sub
+        Dim S = Forms().frmSelection
+        SelOpt = 11
+        T.Start()
+        Dim M = Answering(Sub() S.Buttonok.PerformClick())
+        T.Stop()
+        Assert.Equal({8.0, 8.01, 8.02, 8.03}, ReadPoints(Path.Combine(W, "text", "b.txta.txt.txt")).Select(Function(X) X(0)).OrderBy(Function(X) X))
+        Assert.Contains(M, Function(X) X.Contains("The combined line is written"))
+        ' The main window is only hidden during the task, and shown again after it.
+        Assert.False(S.IsDisposed)
+        Assert.True(S.Visible)
+    End Sub
+
+    Private Iterator Function Controls(C As Control) As IEnumerable(Of Control)
+        For Each X As Control In C.Controls
+            Yield X
+            For Each Y In Controls(X)
+                Yield Y
+            Next
+        Next
+    End Function
+
+    <Fact>
     Public Sub HelpShowsTheArgumentsWindow()
         Forms().frmHelp.Show()
         Forms().frmHelp.ButtonArguments.PerformClick()
