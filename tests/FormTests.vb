@@ -230,9 +230,14 @@ Public Class FormTests
                            End Sub
         Dim S = Forms().frmSelection
         SelOpt = 11
+        Dim M As List(Of String)
         T.Start()
-        Dim M = Answering(Sub() S.Buttonok.PerformClick())
-        T.Stop()
+        Try
+            M = Answering(Sub() S.Buttonok.PerformClick())
+        Finally
+            T.Stop()
+            T.Dispose()
+        End Try
         Assert.Equal({8.0, 8.01, 8.02, 8.03}, ReadPoints(Path.Combine(W, "text", "b.txta.txt.txt")).Select(Function(X) X(0)).OrderBy(Function(X) X))
         Assert.Contains(M, Function(X) X.Contains("The combined line is written"))
         ' The main window is only hidden during the task, and shown again after it.
