@@ -6,6 +6,9 @@ Module modMathFuncs
 #Region "Угловые ф-ии в градусах"
 
     Function ACosD(ByVal value As Double) As Double
+        ' Rounding can push a cosine just outside [-1, 1], which would make ACos return NaN.
+        If value > 1 Then value = 1
+        If value < -1 Then value = -1
         ACosD = ACos(value) / PI * 180
     End Function
 

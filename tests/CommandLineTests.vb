@@ -28,6 +28,11 @@ Public Class CommandLineTests
         Next
         Assert.True(P3.Count > P5.Count)
         Assert.Equal({8.02, 47.01}, P3.Last())
+        ' Nearly touching points, then a nearly north-south segment: rounding takes the cosines
+        ' that FDistance and FDirection turn into angles just past 1.
+        F = WriteLine(W, "north.txt", 10.442, 44.759, 10.4420001, 44.759, 10.4420011, 45.259)
+        Assert.True(RunProgram(W, "1;" & F, 20))
+        Assert.All(ReadPoints(Path.Combine(W, "text", "north.txt_gaps_filled.txt")), Sub(X) Assert.InRange(X(1), 44.759, 45.259))
     End Sub
 
     <Fact>
