@@ -273,6 +273,7 @@ Module modFuncsSubs
             BR.Dispose()
             BR.Close()
             MsgBox("Corruptet file: " & FNy & vbCrLf & "Length of file is not correct!")
+            Num = -1
             If WithArgs Then
                 End
             Else
@@ -1347,7 +1348,7 @@ EndRead:
         MinLat = MLat - HY
         MaxLat = MLat + HY
         '---------------------------------------------- check longitude
-        H = LonNW - LonSW
+        H = LonNE - LonSW
         H = H / 4
         MinLon = MLon - H
         MaxLon = MLon + H
@@ -1536,8 +1537,8 @@ EndRead:
                 Num = -1
                 For I = 0 To MaxNumFN - 1
                     Dim SR As IO.StreamReader
-                    ' Any failure inside this Try ends work on the current file without a message,
-                    ' and the loop moves on to the next file.
+                    ' Any failure inside this Try closes the current file and ends the writing
+                    ' through the error message below.
                     Try
                         SR = My.Computer.FileSystem.OpenTextFileReader(FNx(I))
                         Dim LX As String = " "
@@ -1578,7 +1579,7 @@ EndRead:
                         SomLat = 0
                         ' Each pass writes one 11-record block starting at point X. X advances by
                         ' ten, so blocks never share points.
-                        Do While Num > X
+                        Do While Num >= X
                             SomLon = 0
                             SomLat = 0
                             For Nu = 0 To 9
@@ -1596,6 +1597,7 @@ EndRead:
                                         LatLon(J, 0) = InCoo(Num, 0) * rad
                                         LatLon(J, 1) = InCoo(Num, 1) * rad
                                     Next J
+                                    Exit For
                                 End If
                             Next Nu
                             SomLon = SomLon / 10
@@ -1611,14 +1613,18 @@ EndRead:
                             X += 10
                         Loop
                     Catch ex As Exception
+                        If SR IsNot Nothing Then SR.Close()
+                        Throw
                     End Try
                 Next I
                 BW.Close()
 
             Catch ex As Exception
-                MsgBox("Error writing HCM file!")
+                BW.Close()
+                MsgBox("Error writing HCM file!" & vbCrLf & "Error = " & ex.Message)
                 If WithArgs = False Then
                     frmSelection.Show()
+                    Exit Sub
                 Else
                     End
                 End If
@@ -1627,6 +1633,7 @@ EndRead:
             MsgBox("Error opening the HCM-file. Maybe the 'BORDER' folder is write-protected!")
             If WithArgs = False Then
                 frmSelection.Show()
+                Exit Sub
             Else
                 End
             End If
@@ -1791,6 +1798,7 @@ EndRead:
         Dim CUTpoint1 As Integer
         Dim LATLON(1, 1) As Double
         Call Read_Textfile(FNx(0))
+        If Num < 1 Then Exit Sub
         SelectedFile = FNx(0)
         Cut_Filename()
         If Len(TextPath) = 1 Then
@@ -1805,6 +1813,7 @@ EndRead:
             LATLON(I, 1) = InCoo(I, 1)
         Next I
         Call Read_Textfile(FNx(1))
+        If Num < 1 Then Exit Sub
         SelectedFile = FNx(1)
         Cut_Filename()
         FNo = FNo & CuttedFN & ".txt"
@@ -2496,7 +2505,9 @@ ErrX11:
                         SR.Dispose()
                         MsgBox("Error reading '" & FNx(FI) & "'!")
                         If WithArgs = False Then
+                            BW.Close()
                             frmSelection.Show()
+                            Exit Sub
                         Else
                             End
                         End If
@@ -2506,7 +2517,9 @@ ErrX11:
                 Catch exO As Exception
                     MsgBox("Error opening '" & FNx(FI) & "'.")
                     If WithArgs = False Then
+                        BW.Close()
                         frmSelection.Show()
+                        Exit Sub
                     Else
                         End
                     End If
@@ -2520,27 +2533,30 @@ ErrX11:
                     Dim SR2 As New StreamReader(FNx(FI))
                     For N = 0 To Num
                         LX = SR2.ReadLine
-                        ' Fields are split at every single space, so a line has the form "lon
-                        ' lat". A leading or doubled space leaves an empty field, which Val reads
-                        ' as 0.
-                        Parts = Split(LX, " ", , vbTextCompare)
-                        If UBound(Parts) < 1 Then
+                        ' SplitCor reads every line form that the help allows: leading blanks, and
+                        ' a blank, comma or semicolon between "lon" and "lat".
+                        If SplitCor(LX) = False Then
                             MsgBox("Error in record: " & vbCrLf & LX)
                             If WithArgs = False Then
+                                SR2.Close()
+                                BW.Close()
                                 frmSelection.Show()
+                                Exit Sub
                             Else
                                 End
                             End If
                         End If
-                        InC(N, 0) = Val(Parts(0))
-                        InC(N, 1) = Val(Parts(1))
+                        InC(N, 0) = SplitCooLon
+                        InC(N, 1) = SplitCooLat
                     Next N
                     SR2.Close()
                     SR2.Dispose()
                 Catch exI As Exception
                     MsgBox("Error reading input file.")
                     If WithArgs = False Then
+                        BW.Close()
                         frmSelection.Show()
+                        Exit Sub
                     Else
                         End
                     End If
@@ -2605,6 +2621,7 @@ ErrX11:
                     MsgBox("Error writing HCM file!")
                     If WithArgs = False Then
                         frmSelection.Show()
+                        Exit Sub
                     Else
                         End
                     End If
@@ -2616,6 +2633,7 @@ ErrX11:
             MsgBox("Error opening the HCM-file. Maybe the 'BORDER' folder is write-protected!")
             If WithArgs = False Then
                 frmSelection.Show()
+                Exit Sub
             Else
                 End
             End If

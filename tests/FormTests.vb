@@ -99,6 +99,15 @@ Public Class FormTests
             Last = I
         Next
         Assert.True(Num >= 17)
+
+        ' The other line forms of the help: leading blanks, a comma, two blanks.
+        File.WriteAllLines(FNx(0), {" 8.5 47.25", "8.6,47.3", " 8.7  47.35"})
+        Assert.Contains("is stored", Assert.Single(Answering(AddressOf Write_HCM_new)))
+        Read_HCMfile(H)
+        Assert.Equal({8.7, 47.35}, {Math.Round(InCoo(Num, 0), 9), Math.Round(InCoo(Num, 1), 9)})
+        ' A file that can't be read is no success.
+        FNx(0) = Path.Combine(W, "data", "gone.txt")
+        Assert.DoesNotContain(Answering(AddressOf Write_HCM_new), Function(T) T.Contains("is stored"))
     End Sub
 
     <Fact>
@@ -151,9 +160,10 @@ Public Class FormTests
         Assert.True(PDone)
         MLat = 47.2
         MLon = 8.2
-        Dim Span As Double = LatNE - LatSW
+        Dim Span As Double = LatNE - LatSW, Wide As Double = LonNE - LonNW
         Zoom_in()
         Assert.Equal(Span / 2, MaxLat - MinLat, 6)
+        Assert.InRange(MaxLon - MinLon, Wide / 2 * 0.95, Wide / 2 * 1.05)
         Zoom_out()
         Assert.Equal(47.4, MaxLat)
         Assert.Equal(8.0, MinLon)

@@ -34,8 +34,12 @@ Public Class RuleTests
         Dim F As String = Path.Combine(W, "border", "short.000")
         File.WriteAllBytes(F, New Byte(175 + 16) {})
         Forms().frmSelection.Hide()
-        Dim M = Answering(Sub() Read_HCMfile(F))
+        ' The line read before is not taken for the refused file's points.
+        Read_Textfile(WriteLine(W, "before.txt", 8.0, 47.0, 8.1, 47.1))
+        SelectedFile = F
+        Dim M = Answering(AddressOf HCMTextFile)
         Assert.Contains(M, Function(T) T.Contains("Length of file is not correct"))
+        Assert.False(File.Exists(Path.Combine(W, "text", "short.000_from_HCM_format.txt")))
         Assert.True(Forms().frmSelection.Visible)
     End Sub
 
@@ -60,6 +64,9 @@ Public Class RuleTests
         ' Ends more than 500 m apart are refused, and nothing is written.
         Assert.Null(Joined({8.0, 47.0, 8.01, 47.0}, {8.02, 47.0, 8.03, 47.0}))
         Assert.Contains(M, Function(T) T.Contains("greater than 500 m"))
+        ' An empty file is refused with its message, and nothing is written.
+        Assert.Null(Joined({}, {8.0, 47.0, 8.01, 47.0}))
+        Assert.Contains(M, Function(T) T.Contains("contains no records"))
     End Sub
 
     <Fact>
