@@ -331,7 +331,9 @@ Module Modxkm
                 Do While ProgStep > ProgLast
                     ProgLast = ProgLast + 1
                     If WithArgs = False Then
-                        frmProgress.PictureBox1.CreateGraphics().DrawLine(Pens.Blue, ProgLast, 1, ProgLast, HProg - 4)
+                        Using G As Graphics = frmProgress.PictureBox1.CreateGraphics()
+                            G.DrawLine(Pens.Blue, ProgLast, 1, ProgLast, HProg - 4)
+                        End Using
                     End If
                 Loop
                 ProgText = Format(100.0 * ProgVal, "##0.0")           'Format as "44,5" or "100,0"

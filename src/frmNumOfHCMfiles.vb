@@ -95,8 +95,9 @@ Public Class frmNumOfHCMfiles
         End If
 
         ' The range is checked again here because TextChanged only warns and never rejects the
-        ' input. Val reads leading digits, so "07" gives 7.
-        MaxNumFN = CInt(Val(TextBox1.Text))
+        ' input. Val reads leading digits, so "07" gives 7. Numbers above 10 become 11 before the
+        ' conversion, so a long digit string is refused instead of overflowing.
+        MaxNumFN = CInt(Math.Min(Val(TextBox1.Text), 11))
 
         If MaxNumFN < 1 Or MaxNumFN > 10 Then
 

@@ -131,9 +131,9 @@ Public Class frmPicture
 
         Dim ab1 As Integer
 
-        ' ab1 is the bar length in pixels: Zoom / Pixel_km pixels, scaled by the box width over
-        ' y_pix_act. Example: width 400, y_pix_act 375, Zoom 200, Pixel_km 1.05 give about 203.
-        ab1 = x0 * (Zoom / Pixel_km) / y_pix_act
+        ' ab1 is the bar length in pixels: Zoom / Pixel_km pixels, the map's own scale. Example:
+        ' Zoom 200 and Pixel_km 1.05 give about 190.
+        ab1 = Zoom / Pixel_km
         ' This centres the bar in the box, and d puts it at half the box height; both the bar and
         ' the end ticks reach 5 pixels above and below it.
         x0 = (x0 - ab1) / 2
@@ -143,8 +143,10 @@ Public Class frmPicture
             .DrawLine(Pens.Black, x0, d, x0 + ab1, d)
             .DrawLine(Pens.Black, x0, d - 5, x0, d + 5)
             .DrawLine(Pens.Black, x0 + ab1, d - 5, x0 + ab1, d + 5)
+            .Dispose()
         End With
 
+        If PictureBox2.Image IsNot Nothing Then PictureBox2.Image.Dispose()
         PictureBox2.Image = PB2
 
         'rechteck
@@ -687,7 +689,7 @@ Public Class frmPicture
         y0 = PictureBox2.Height
 
 
-        ab1 = x0 * (Zoom / Pixel_km) / y_pix1
+        ab1 = Zoom / Pixel_km
         x0 = (x0 - ab1) / 2
         d = y0 / 2
 
@@ -792,7 +794,7 @@ Public Class frmPicture
 
 
         ButtonReturn.Visible = True
-        ButtonStyle.Visible = True
+        ButtonStyle.Visible = (SelOpt = 2 Or SelOpt = 4)
         Label6.Visible = True
         Label7.Visible = True
 

@@ -426,6 +426,9 @@ Public Class frmSettings
                 If i = 0 Then
 
                     ret = Dir(BorderPath, FileAttribute.Directory)
+                    ' With one backslash the first level is the whole path, and no later one is
+                    ' searched.
+                    i = Len(BorderPath) + 1
 
                 Else
 

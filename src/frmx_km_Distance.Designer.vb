@@ -77,6 +77,7 @@ Partial Class frmx_km_Distance
         Me.Controls.Add(Me.ButtonOk)
         Me.Font = New System.Drawing.Font("Times New Roman", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
+        Me.KeyPreview = True
         Me.Margin = New System.Windows.Forms.Padding(4)
         Me.Name = "frmx_km_Distance"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
