@@ -2450,7 +2450,6 @@ ErrX11:
         Const rad As Double = Math.PI / 180
         Dim FNo, LX As String
         Dim InC(1, 1) As Double
-        Dim Parts() As String
         Dim N, Cnt As Integer
         Dim SomLon, SomLat As Double
         Dim FI As Integer
