@@ -133,9 +133,13 @@ Module modFuncsSubs
                 SW.Close()
                 SW.Dispose()
                 MsgBox("Error writing '" & TextN & "'" & vbCrLf & "Error = " & exv.Message)
+                If WithArgs = False Then frmSelection.Show()
+                Exit Sub
             End Try
         Catch ex As Exception
             MsgBox("Error opening file '" & TextN & "'" & vbCrLf & "Error = " & ex.Message)
+            If WithArgs = False Then frmSelection.Show()
+            Exit Sub
         End Try
         If WithArgs = False Then
             MsgBox("Number of original points = " & Format(Num + 1, "########0") & vbCrLf & "Number of resulting points = " & Format(Num_Gap + 1, "########0") & vbCrLf & "New file = " & TextN)
@@ -1662,7 +1666,18 @@ EndRead:
         Else
             FNo = TextPath & "\" & CuttedFN & "_upside_down.txt"
         End If
-        Dim SW As IO.StreamWriter = My.Computer.FileSystem.OpenTextFileWriter(FNo, False)
+        Dim SW As IO.StreamWriter
+        Try
+            SW = My.Computer.FileSystem.OpenTextFileWriter(FNo, False)
+        Catch ex As Exception
+            MsgBox("Error opening file '" & FNo & "'" & vbCrLf & "Error = " & ex.Message)
+            If WithArgs = True Then
+                End
+            Else
+                frmSelection.Show()
+                Exit Sub
+            End If
+        End Try
         For P = Num To 0 Step -1
             TST = OutFormat(InCoo(P, 0), InCoo(P, 1))
             TST = Replace(TST, ",", ".",,, CompareMethod.Text)
@@ -1728,7 +1743,18 @@ EndRead:
             FNo = TextPath & "\" & CuttedFN & "_from_HCM_format.txt"
         End If
         '--------------------------------------------------- here all is written
-        Dim SW As IO.StreamWriter = My.Computer.FileSystem.OpenTextFileWriter(FNo, False)
+        Dim SW As IO.StreamWriter
+        Try
+            SW = My.Computer.FileSystem.OpenTextFileWriter(FNo, False)
+        Catch ex As Exception
+            MsgBox("Error opening file '" & FNo & "'" & vbCrLf & "Error = " & ex.Message)
+            If WithArgs = True Then
+                End
+            Else
+                frmSelection.Show()
+                Exit Sub
+            End If
+        End Try
         For P = 0 To Num
             TST = OutFormat(InCoo(P, 0), InCoo(P, 1))
             TST = Replace(TST, ",", ".",,, CompareMethod.Text)
@@ -1766,7 +1792,18 @@ EndRead:
         Else
             FNo = TextPath & "\" & CuttedFN & "_Lat_Lon_reversed.txt"
         End If
-        Dim SW As IO.StreamWriter = My.Computer.FileSystem.OpenTextFileWriter(FNo, False)
+        Dim SW As IO.StreamWriter
+        Try
+            SW = My.Computer.FileSystem.OpenTextFileWriter(FNo, False)
+        Catch ex As Exception
+            MsgBox("Error opening file '" & FNo & "'" & vbCrLf & "Error = " & ex.Message)
+            If WithArgs = True Then
+                End
+            Else
+                frmSelection.Show()
+                Exit Sub
+            End If
+        End Try
         For P = 0 To Num
             TST = OutFormat(InCoo(P, 1), InCoo(P, 0))
             TST = Replace(TST, ",", ".",,, CompareMethod.Text)

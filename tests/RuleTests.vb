@@ -44,6 +44,27 @@ Public Class RuleTests
     End Sub
 
     <Fact>
+    Public Sub FileJobsReportAnOutputFileThatCannotBeOpened()
+        ' The text folder is gone after the start: each job shows the error alone, no new file,
+        ' and brings back the main window.
+        TextPath = Path.Combine(W, "gone")
+        Dim Hcm As String = Path.Combine(W, "border", "h.000")
+        Using BW As New BinaryWriter(File.Open(Hcm, FileMode.Create))
+            For I = 0 To 10
+                BW.Write(0.15 + I * 0.0001)
+                BW.Write(0.82)
+            Next
+        End Using
+        Dim Txt As String = WriteLine(W, "t.txt", 8.0, 47.0, 8.01, 47.0)
+        For Each Job In New Dictionary(Of Action, String) From {{AddressOf Gap_Fill, Txt}, {AddressOf upside_down, Txt}, {AddressOf LatLonReversed, Txt}, {AddressOf HCMTextFile, Hcm}}
+            Forms().frmSelection.Hide()
+            SelectedFile = Job.Value
+            Assert.Contains("Error opening file", Assert.Single(Answering(Job.Key)))
+            Assert.True(Forms().frmSelection.Visible)
+        Next
+    End Sub
+
+    <Fact>
     Public Sub CombiningJoinsAtTheNearestEnds()
         Dim M As List(Of String) = Nothing
         Dim Joined = Function(A As Double(), B As Double()) As Double()
