@@ -23,8 +23,8 @@ Public Class frmPictureFilename
         If LCase(Microsoft.VisualBasic.Right(PictFilename, 4)) <> ".png" Then PictFilename = PictFilename & ".png"
         Try
             ' A FileStream takes the path as the other outputs do.
-            Using FS As New IO.FileStream(PictFilename, IO.FileMode.Create)
-                frmPicture.PictureBox3.Image.Save(FS, Imaging.ImageFormat.Png)
+            Using PictureFile As New IO.FileStream(PictFilename, IO.FileMode.Create)
+                frmPicture.PictureBox3.Image.Save(PictureFile, Imaging.ImageFormat.Png)
             End Using
             MsgBox("The picture is stored as '" & PictFilename & "'.")
         Catch ex As Exception
